@@ -257,9 +257,9 @@ namespace Dalvafen.FreeShapeButton {
 		[Description("既定ボタン時に表示されるイメージです。")]
 		[DefaultValue(null)]
 		public Bitmap DefaultButtonImage {
-			get { return this.bmps[(int)State.Default]; }
+			get { return this.bmps[(int)State.DefaultButton]; }
 			set {
-				this.bmps[(int)State.Default] = value;
+				this.bmps[(int)State.DefaultButton] = value;
 				this.SetRegions();
 				this.Invalidate();
 			}
@@ -328,9 +328,9 @@ namespace Dalvafen.FreeShapeButton {
 		[Description("既定ボタン時に表示されるフォントです。")]
 		[DefaultValue(null)]
 		public Font DefaultButtonFont {
-			get { return this.fonts[(int)State.Default]; }
+			get { return this.fonts[(int)State.DefaultButton]; }
 			set {
-				this.fonts[(int)State.Default] = value;
+				this.fonts[(int)State.DefaultButton] = value;
 				this.Invalidate();
 			}
 		}
@@ -407,18 +407,18 @@ namespace Dalvafen.FreeShapeButton {
 		[Category("Appearance")]
 		[Description("既定ボタン時に表示される前景色です。")]
 		public Color DefaultButtonForeColor {
-			get { return this.foreColors[(int)State.Default]; }
+			get { return this.foreColors[(int)State.DefaultButton]; }
 			set {
-				this.foreColors[(int)State.Default] = value;
+				this.foreColors[(int)State.DefaultButton] = value;
 				this.Invalidate();
 			}
 		}
 
 		public bool ShouldSerializeDefaultButtonForeColor() {
-			return Color.Empty != this.foreColors[(int)State.Default];
+			return Color.Empty != this.foreColors[(int)State.DefaultButton];
 		}
 		public void ResetDefaultButtonForeColor() {
-			this.foreColors[(int)State.Default] = Color.Empty;
+			this.foreColors[(int)State.DefaultButton] = Color.Empty;
 		}
 
 		public override Color BackColor {
@@ -489,18 +489,18 @@ namespace Dalvafen.FreeShapeButton {
 		[Category("Appearance")]
 		[Description("既定ボタン時に表示される背景色です。")]
 		public Color DefaultButtonBackColor {
-			get { return this.backColors[(int)State.Default]; }
+			get { return this.backColors[(int)State.DefaultButton]; }
 			set {
-				this.backColors[(int)State.Default] = value;
+				this.backColors[(int)State.DefaultButton] = value;
 				this.Invalidate();
 			}
 		}
 
 		public bool ShouldSerializeDefaultButtonBackColor() {
-			return Color.Empty != this.backColors[(int)State.Default];
+			return Color.Empty != this.backColors[(int)State.DefaultButton];
 		}
 		public void ResetDefaultButtonBackColor() {
-			this.backColors[(int)State.Default] = Color.Empty;
+			this.backColors[(int)State.DefaultButton] = Color.Empty;
 		}
 
 		protected override void OnCreateControl() {
@@ -656,9 +656,9 @@ namespace Dalvafen.FreeShapeButton {
 				this.currentBmp = bmp;
 				if ( ImageAnimator.CanAnimate(this.currentBmp) ) {
 					ImageAnimator.Animate(this.currentBmp, new EventHandler(this.OnFrameChanged));
-					ImageAnimator.UpdateFrames();
 				}
 			}
+			ImageAnimator.UpdateFrames();
 
 			if ( this.FitRegionToStateImage ) {
 				// A clone is assigned so that the control's Region is a separate object from the

@@ -1065,9 +1065,9 @@ namespace Dalvafen.FreeShapeButton
 				if( ImageAnimator.CanAnimate( currentBmp ) )
 				{
 					ImageAnimator.Animate( currentBmp, new EventHandler( OnFrameChanged ) );
-					ImageAnimator.UpdateFrames();
 				}
 			}
+			ImageAnimator.UpdateFrames();
 
 			if( Appearance == Appearance.Normal )
 			{

@@ -916,9 +916,9 @@ namespace Dalvafen.FreeShapeButton{
 				if (System.Drawing.ImageAnimator.CanAnimate(currentBmp))
 				{
 					System.Drawing.ImageAnimator.Animate(currentBmp, new EventHandler(OnFrameChanged));
-					System.Drawing.ImageAnimator.UpdateFrames();
 				}
 			}
+			System.Drawing.ImageAnimator.UpdateFrames();
 			
 			//FitRegionToStateImageがtrueのときだけ
 			if (!DesignMode && FitRegionToStateImage)

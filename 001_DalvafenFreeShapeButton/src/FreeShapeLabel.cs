@@ -459,9 +459,9 @@ namespace Dalvafen.FreeShapeButton {
 				this.currentBmp=bmp;
 				if(ImageAnimator.CanAnimate(this.currentBmp)) {
 					ImageAnimator.Animate(this.currentBmp,new EventHandler(this.OnFrameChanged));
-					ImageAnimator.UpdateFrames();
 				}
 			}
+			ImageAnimator.UpdateFrames();
 			if(this.FitRegionToStateImage) {
 				Region region=Common.GetRegion(this.rgns,this.State,this.Region);
 				// The control gets a clone, so the cached per-state region in rgns stays its own

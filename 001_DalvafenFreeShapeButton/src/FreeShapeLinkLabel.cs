@@ -833,9 +833,9 @@ namespace Dalvafen.FreeShapeButton
 				if (ImageAnimator.CanAnimate(currentBmp))
 				{
 					ImageAnimator.Animate(currentBmp, new EventHandler(OnFrameChanged));
-					ImageAnimator.UpdateFrames();
 				}
 			}
+			ImageAnimator.UpdateFrames();
 			if (FitRegionToStateImage)
 			{
 				// The region is cloned so that the control owns its own copy and the shared entry

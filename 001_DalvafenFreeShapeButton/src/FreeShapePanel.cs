@@ -438,9 +438,9 @@ namespace Dalvafen.FreeShapeButton {
         // Animated images register OnFrameChanged, which repaints the region for each new frame.
         if (ImageAnimator.CanAnimate(currentBmp)) {
           ImageAnimator.Animate(currentBmp, new EventHandler(OnFrameChanged));
-          ImageAnimator.UpdateFrames();
         }
       }
+      ImageAnimator.UpdateFrames();
       // The region is cloned so the control never shares the cached Region object kept in rgns.
       if (FitRegionToStateImage) {
         Region = Common.GetRegion(rgns, State, Region).Clone();

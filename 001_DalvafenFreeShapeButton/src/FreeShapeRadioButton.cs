@@ -692,9 +692,9 @@ public class FreeShapeRadioButton : RadioButton
             //アニメーションイメージの場合
             if(ImageAnimator.CanAnimate(currentBmp)){
                 ImageAnimator.Animate(currentBmp, new EventHandler(OnFrameChanged));
-                ImageAnimator.UpdateFrames();
             }
         }
+        ImageAnimator.UpdateFrames();
 
         if(Appearance == Appearance.Normal){ //通常描画
             //コントロールの背景色を塗りつぶします。（透過色もサポートします）
