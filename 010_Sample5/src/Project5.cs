@@ -44,6 +44,7 @@ namespace Project5
 			// Returns only when this window closes.
 			Application.Run(new Sample5.TWinForm1());
 		}
+		[STAThread] static void Main() { Project5(); }
 	}
 	
 	

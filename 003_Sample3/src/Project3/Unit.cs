@@ -13,5 +13,6 @@ namespace Project3
 		{
 			Application.Run(new global::Sample3.TWinForm1());
 		}
+		[STAThread] static void Main() { Project3(); }
 	}
 }

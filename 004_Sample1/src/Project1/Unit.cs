@@ -22,5 +22,6 @@ namespace Project1
 		/// </summary>
 		[STAThread]
 		static public void Project1() => Application.Run(new Sample1.TWinForm1());
+		[STAThread] static void Main() => Project1();
 	}
 }

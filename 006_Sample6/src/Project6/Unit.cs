@@ -20,5 +20,6 @@ namespace Project6
     /// </summary>
     [STAThread]
     public static void Project6() => Application.Run((Form) new TWinForm1());
+    [STAThread] static void Main() => Project6();
   }
 }
