@@ -298,6 +298,12 @@ namespace sample5
 			}
 			return max;
 		}
+		private void 初期値計算(double r, int N)	// x_i^(0) = -A[1]/N + r * exp(j(2πi/N + π/(2N)))
+		{
+			int i;
+			for (i = 0; i < N; i++)
+				X[i] = -A[1] / N + r * Complex.Exp(new Complex(0.0, 2.0 * System.Math.PI * i / N + System.Math.PI / (2.0 * N)));
+		}
 		/// <summary>
 		/// Returns true when the iteration did not converge and false when it did, so the caller
 		/// shows the notice on true. The array A is normalised in place.
