@@ -505,7 +505,6 @@ namespace Dalvafen.FreeShapeButton {
 
 		protected override void OnCreateControl() {
 			this.SetValue();
-			Common.VerifyValue(this, this.ZyxCode, this.ZyxData, DesignMode);
 
 			// These values captured at creation are the fallbacks used in the Normal state or when
 			// a state has no setting of its own.
@@ -514,6 +513,7 @@ namespace Dalvafen.FreeShapeButton {
 			this.normalBackColor = this.BackColor;
 
 			this.SetRegions();
+			Common.VerifyValue(this, this.ZyxCode, this.ZyxData, DesignMode);
 			base.OnCreateControl();
 		}
 

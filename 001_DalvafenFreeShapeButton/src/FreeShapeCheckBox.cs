@@ -869,7 +869,6 @@ namespace Dalvafen.FreeShapeButton
 			// SetValue only changes anything in design mode. The pair it writes is then passed to
 			// VerifyValue.
 			SetValue();
-			Common.VerifyValue( this, ZyxCode, ZyxData, DesignMode );
 
 			//プロパティから直接とる規定値を初期化する
 			normalFont			= Font;
@@ -879,6 +878,7 @@ namespace Dalvafen.FreeShapeButton
 			// Regions are built here because SetRegions does nothing before Created.
 			SetRegions();
 
+			Common.VerifyValue( this, ZyxCode, ZyxData, DesignMode );
 			base.OnCreateControl();
 		}
 		/// <summary>

@@ -333,7 +333,6 @@ namespace Dalvafen.FreeShapeButton {
 
 		protected override void OnCreateControl() {
 			this.SetValue();
-			Common.VerifyValue(this,this.ZyxCode,this.ZyxData,this.DesignMode);
 
 			// Normal font and colours are captured when the handle is created, after
 			// designer-assigned values are in place. Paint falls back to them when a state has no
@@ -345,6 +344,7 @@ namespace Dalvafen.FreeShapeButton {
 			// Regions are built only once Created is true, so this is the first point they can be
 			// computed.
 			this.SetRegions();
+			Common.VerifyValue(this,this.ZyxCode,this.ZyxData,this.DesignMode);
 			base.OnCreateControl();
 		}
 

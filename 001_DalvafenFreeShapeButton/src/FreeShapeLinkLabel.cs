@@ -671,13 +671,13 @@ namespace Dalvafen.FreeShapeButton
 		{
 			// 以下1行必須
 			SetValue();
-			Common.VerifyValue(this, this.ZyxCode, this.ZyxData, this.DesignMode);
 
 			// The current font and back colour are captured as the normal values before the first
 			// paint swaps in state values.
 			normalFont = Font;
 			normalBackColor = BackColor;
 			SetRegions();
+			Common.VerifyValue(this, this.ZyxCode, this.ZyxData, this.DesignMode);
 			base.OnCreateControl();
 		}
 

@@ -332,11 +332,11 @@ namespace Dalvafen.FreeShapeButton {
     /// </summary>
     protected override void OnCreateControl() {
       SetValue();
-      Common.VerifyValue(this, ZyxCode, ZyxData, DesignMode);
       normalFont = Font;
       normalForeColor = ForeColor;
       normalBackColor = BackColor;
       SetRegions();
+      Common.VerifyValue(this, ZyxCode, ZyxData, DesignMode);
       base.OnCreateControl();
     }
     protected override void OnSizeChanged(EventArgs e) {

@@ -525,7 +525,6 @@ public class FreeShapeRadioButton : RadioButton
     protected override void OnCreateControl()
     {
         this.SetValue();
-        Common.VerifyValue(this, this.ZyxCode, this.ZyxData, this.DesignMode);
         // The values the designer or user assigned before creation are captured as the Normal
         // fallbacks. The Font and color setters keep them up to date after this.
         this.normalFont = this.Font;
@@ -534,6 +533,7 @@ public class FreeShapeRadioButton : RadioButton
         // This runs after Created becomes usable and before base.OnCreateControl, so the first
         // paint already has regions.
         this.SetRegions();
+        Common.VerifyValue(this, this.ZyxCode, this.ZyxData, this.DesignMode);
         base.OnCreateControl();
     }
     ///<summary>SizeChangedイベントを発生させます。このメソッドは派生クラスに継承されて特定の機能を拡張するために使用されます。</summary>
