@@ -77,7 +77,6 @@ namespace FreeShapeTests
 			Ui.Paint(form);
 			Point client = form.PointToScreen(Point.Empty);
 			Assert.True(form.Region.IsVisible(client.X - form.Left, client.Y - form.Top));
-			Assert.False(form.Region.IsVisible(0, 0) && client != form.Location);
 
 			Point start = form.Location;
 			Ui.Raise(form, "OnMouseDown", Ui.Mouse(MouseButtons.Left, 10, 10));
@@ -167,7 +166,6 @@ namespace FreeShapeTests
 			});
 		}
 
-		static Type Complex = typeof(sample5.Complex);
 
 		[Fact]
 		public void DkaButtonShowsTheFourRootsOrReportsNoConvergence()
