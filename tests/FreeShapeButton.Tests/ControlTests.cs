@@ -298,11 +298,11 @@ namespace FreeShapeTests
 		{
 			Ui.Run(() =>
 			{
-				var button = new FreeShapeButton { NormalImage = Ui.Image(40, 20, Color.Red) };
-				var form = new Form();
-				form.Controls.Add(button);
+				var form = Ui.Show(new Form());
+				var button = new FreeShapeButton { NormalImage = Ui.Image(40, 20, Color.Red), FitRegionToStateImage = true };
 				Assert.Empty(Ui.Messages);
-				Ui.Show(form);
+				// Added to a form already on screen, the button is painted while its notice is up.
+				form.Controls.Add(button);
 				Assert.Equal(new[] { "Thanks for your evaluation of our FreeShapeButton.NET !" }, Ui.Messages);
 				Ui.SameColor(Color.Red, Ui.Paint(button).GetPixel(5, 5));
 			});
