@@ -78,6 +78,17 @@ namespace FreeShapeTests
 			Point client = form.PointToScreen(Point.Empty);
 			Assert.True(form.Region.IsVisible(client.X - form.Left, client.Y - form.Top));
 
+			FreeShapeButton pad = Ui.Find<FreeShapeButton>(form, "freeShapeButtonCenter");
+			pad.Focus();
+			Ui.Raise(pad, "OnMouseEnter", EventArgs.Empty);
+			Ui.Raise(pad, "OnMouseMove", Ui.Mouse(MouseButtons.None, 20, 20));
+			Ui.Raise(pad, "OnMouseDown", Ui.Mouse(MouseButtons.Left, 20, 20));
+			Ui.Paint(pad);
+			Ui.SameColor(pad.ActiveImage.GetPixel(20, 20), Ui.OnScreen(pad, 20, 20));
+			Ui.Raise(pad, "OnMouseUp", Ui.Mouse(MouseButtons.Left, 20, 20));
+			Ui.Paint(pad);
+			Ui.SameColor(pad.NormalImage.GetPixel(20, 20), Ui.OnScreen(pad, 20, 20));
+
 			Point start = form.Location;
 			Ui.Raise(form, "OnMouseDown", Ui.Mouse(MouseButtons.Left, 10, 10));
 			Ui.Raise(form, "OnMouseMove", Ui.Mouse(MouseButtons.Left, 30, 25));

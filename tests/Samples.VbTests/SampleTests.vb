@@ -56,6 +56,17 @@ Public Class SampleTests
                 Dim client As Point = form.PointToScreen(Point.Empty)
                 Assert.True(form.Region.IsVisible(client.X - form.Left, client.Y - form.Top))
 
+                Dim pad As FreeShapeButton = Ui.Find(Of FreeShapeButton)(form, "freeShapeButtonCenter")
+                pad.Focus()
+                Ui.Raise(pad, "OnMouseEnter", EventArgs.Empty)
+                Ui.Raise(pad, "OnMouseMove", Ui.Mouse(MouseButtons.None, 20, 20))
+                Ui.Raise(pad, "OnMouseDown", Ui.Mouse(MouseButtons.Left, 20, 20))
+                Ui.Paint(pad)
+                Ui.SameColor(pad.ActiveImage.GetPixel(20, 20), Ui.OnScreen(pad, 20, 20))
+                Ui.Raise(pad, "OnMouseUp", Ui.Mouse(MouseButtons.Left, 20, 20))
+                Ui.Paint(pad)
+                Ui.SameColor(pad.NormalImage.GetPixel(20, 20), Ui.OnScreen(pad, 20, 20))
+
                 Dim start As Point = form.Location
                 Ui.Raise(form, "OnMouseDown", Ui.Mouse(MouseButtons.Left, 10, 10))
                 Ui.Raise(form, "OnMouseMove", Ui.Mouse(MouseButtons.Left, 30, 25))

@@ -73,6 +73,15 @@ Module Ui
         Return shot
     End Function
 
+    ''' <summary>The colour the screen shows at a point of the control.</summary>
+    Public Function OnScreen(control As Control, x As Integer, y As Integer) As Color
+        Dim shot As New Bitmap(1, 1)
+        Using g As Graphics = Graphics.FromImage(shot)
+            g.CopyFromScreen(control.PointToScreen(New Point(x, y)), Point.Empty, New Size(1, 1))
+        End Using
+        Return shot.GetPixel(0, 0)
+    End Function
+
     ''' <summary>Raises one of the control's input handlers (OnMouseEnter, OnMouseDown, ...).</summary>
     Public Sub Raise(control As Control, handler As String, e As EventArgs)
         Dim method As MethodInfo = Nothing
