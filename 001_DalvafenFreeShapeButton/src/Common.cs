@@ -142,6 +142,9 @@ namespace Dalvafen.FreeShapeButton
 						(colors[4] != Color.Empty ? colors[4] : 
 						(colors[5] != Color.Empty ? colors[5] : colors[1])));
 					break;
+				case State.Disabled:
+					color = colors[3];
+					break;
 				case State.Focused:
 					color = (colors[4] != Color.Empty ? colors[4] : colors[5]);
 					break;

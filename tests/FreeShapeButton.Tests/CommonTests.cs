@@ -60,6 +60,8 @@ namespace FreeShapeTests
 			Assert.Equal(Color.Red, Common.GetColor(colors, State.DefaultButton, Color.Blue, Color.Black));
 			Assert.Equal(Color.Blue, Common.GetColor(colors, State.Hover, Color.Blue, Color.Black));
 			Assert.Equal(Color.Black, Common.GetColor(colors, State.Normal, Color.Blue, Color.Black));
+			colors[3] = Color.Gray;
+			Assert.Equal(Color.Gray, Common.GetColor(colors, State.Disabled, Color.Blue, Color.Black));
 		}
 
 		[Fact]
