@@ -197,6 +197,7 @@ namespace FreeShapeTests
 				MethodInfo dka = typeof(sample5.Form1).GetMethod("DKA", BindingFlags.Instance | BindingFlags.NonPublic);
 				var a = new double[] { 1, -9, -7, -35, 50 };
 				Assert.True((bool)dka.Invoke(form, new object[] { a, 4, 1e-8, 1 }));
+				Assert.True(sample5.Complex.Sqrt(new sample5.Complex(3, -4)) == new sample5.Complex(2, -1));
 			});
 		}
 	}

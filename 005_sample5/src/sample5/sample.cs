@@ -175,9 +175,9 @@ namespace sample5
 		{
 			double Z;
 			Z = System.Math.Sqrt(a.R * a.R + a.I * a.I);
-			// Both parts come from real square roots, so the imaginary part of the result is never
-			// negative.
-			return new Complex( System.Math.Sqrt((Z+a.R)/2), System.Math.Sqrt((Z-a.R)/2));
+			// Both parts come from real square roots; the imaginary part takes the sign of a.I, so
+			// the result squares to a.
+			return new Complex( System.Math.Sqrt((Z+a.R)/2), (a.I < 0 ? -1 : 1) * System.Math.Sqrt((Z-a.R)/2));
 		}
 		public static Complex Exp(Complex a)
 		{
