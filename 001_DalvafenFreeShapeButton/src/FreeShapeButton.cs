@@ -51,6 +51,9 @@ namespace Dalvafen.FreeShapeButton {
 			if ( disposing && components != null ) {
 				components.Dispose();
 			}
+			if ( disposing ) {
+				ImageAnimator.StopAnimate(this.currentBmp, new EventHandler(this.OnFrameChanged));
+			}
 			base.Dispose(disposing);
 		}
 
@@ -653,6 +656,7 @@ namespace Dalvafen.FreeShapeButton {
 			// Animation is started only when the displayed bitmap changes, so one image is not
 			// registered with ImageAnimator more than once.
 			if ( object.ReferenceEquals(this.currentBmp, bmp) == false ) {
+				ImageAnimator.StopAnimate(this.currentBmp, new EventHandler(this.OnFrameChanged));
 				this.currentBmp = bmp;
 				if ( ImageAnimator.CanAnimate(this.currentBmp) ) {
 					ImageAnimator.Animate(this.currentBmp, new EventHandler(this.OnFrameChanged));
@@ -662,17 +666,25 @@ namespace Dalvafen.FreeShapeButton {
 
 			if ( this.FitRegionToStateImage ) {
 				// A clone is assigned so that the control's Region is a separate object from the
-				// entry kept in rgns.
-				this.Region = (Region)Common.GetRegion(this.rgns, this.State, this.Region).Clone();
+				// entry kept in rgns. It is assigned only when the shape differs, since a new
+				// Region redraws the control.
+				Region rgn = Common.GetRegion(this.rgns, this.State, this.Region);
+				if ( this.Region == null || rgn.Equals(this.Region, pe.Graphics) == false ) {
+					this.Region = (Region)rgn.Clone();
+				}
 			}
 			else if ( this.Region != null ) {
 				this.Region = null;
 			}
 
 			Graphics g = pe.Graphics;
-			g.FillRectangle(new SolidBrush(this.BackColor), this.ClientRectangle);
+			using ( SolidBrush brush = new SolidBrush(this.BackColor) ) {
+				g.FillRectangle(brush, this.ClientRectangle);
+			}
 			if ( this.BackgroundImage != null ) {
-				g.FillRectangle(new TextureBrush(BackgroundImage), ClientRectangle);
+				using ( TextureBrush brush = new TextureBrush(BackgroundImage) ) {
+					g.FillRectangle(brush, ClientRectangle);
+				}
 			}
 			
 			// DrawStateImage is a bit mask with one bit per State value. The image is drawn only
@@ -709,7 +721,9 @@ namespace Dalvafen.FreeShapeButton {
 					this.TextAlign, g.MeasureString(this.Text, this.Font), this.RightToLeft);
 
 				if ( this.Enabled ) {
-					g.DrawString(this.Text, this.Font, new SolidBrush(this.ForeColor), rectF);
+					using ( SolidBrush brush = new SolidBrush(this.ForeColor) ) {
+						g.DrawString(this.Text, this.Font, brush, rectF);
+					}
 					if ( this.Focused ) {
 						// The focus rectangle is grown around the measured text: it starts 1 pixel
 						// up and left and is 4 pixels wider and taller.

@@ -71,6 +71,8 @@ namespace Dalvafen.FreeShapeButton
 		{
 			if( disposing && components != null )
 				components.Dispose();
+			if( disposing )
+				ImageAnimator.StopAnimate( currentBmp, new EventHandler( OnFrameChanged ) );
 			base.Dispose( disposing );
 		}
 		#region コンポーネント デザイナで生成されたコード
@@ -1061,6 +1063,7 @@ namespace Dalvafen.FreeShapeButton
 			// the same image do not register OnFrameChanged again.
 			if( bmp != currentBmp )
 			{
+				ImageAnimator.StopAnimate( currentBmp, new EventHandler( OnFrameChanged ) );
 				currentBmp = bmp;
 				if( ImageAnimator.CanAnimate( currentBmp ) )
 				{
@@ -1072,9 +1075,11 @@ namespace Dalvafen.FreeShapeButton
 			if( Appearance == Appearance.Normal )
 			{
 				//BackColor と BackgroundImage で塗りたくる
-				pe.Graphics.FillRectangle( new SolidBrush( BackColor ), ClientRectangle );
+				using( SolidBrush brush = new SolidBrush( BackColor ) )
+					pe.Graphics.FillRectangle( brush, ClientRectangle );
 				if( BackgroundImage != null )
-					pe.Graphics.FillRectangle( new TextureBrush( BackgroundImage ), ClientRectangle );
+					using( TextureBrush brush = new TextureBrush( BackgroundImage ) )
+						pe.Graphics.FillRectangle( brush, ClientRectangle );
 
 				//Image を用意された場所に描く
 				if( Image != null )
@@ -1100,15 +1105,22 @@ namespace Dalvafen.FreeShapeButton
 			else
 			{
 				//リージョンの更新
+				// A new Region redraws the control, so it is assigned only when the shape differs.
 				if( FitRegionToStateImage )
-					Region = Common.GetRegion( rgns, State, Region ).Clone();
+				{
+					Region rgn = Common.GetRegion( rgns, State, Region );
+					if( Region == null || !rgn.Equals( Region, pe.Graphics ) )
+						Region = rgn.Clone();
+				}
 				else if( Region != null )
 					Region = null;
 
 				//BackColor と BackgroundImage で塗りたくる
-				pe.Graphics.FillRectangle( new SolidBrush( BackColor ), ClientRectangle );
+				using( SolidBrush brush = new SolidBrush( BackColor ) )
+					pe.Graphics.FillRectangle( brush, ClientRectangle );
 				if( BackgroundImage != null )
-					pe.Graphics.FillRectangle( new TextureBrush( BackgroundImage ), ClientRectangle );
+					using( TextureBrush brush = new TextureBrush( BackgroundImage ) )
+						pe.Graphics.FillRectangle( brush, ClientRectangle );
 
 				//ボタンの画像を表示する
 				if( ( (int)DrawStateImage >> (int)State & 1 ) != 0 )
@@ -1143,7 +1155,8 @@ namespace Dalvafen.FreeShapeButton
 				RectangleF dst = Common.GetDrawRect( ClientRectangle, ca, currentBmp.Size, TextAlign, pe.Graphics.MeasureString( Text, Font ), RightToLeft );
 				if( Enabled )
 				{
-					pe.Graphics.DrawString( Text, Font, new SolidBrush( ForeColor ), dst );
+					using( SolidBrush brush = new SolidBrush( ForeColor ) )
+						pe.Graphics.DrawString( Text, Font, brush, dst );
 					// The focus rectangle reaches 1 pixel left of and above the text. Its right
 					// and bottom edges lie 3 pixels past the text.
 					if( Focused )

@@ -152,6 +152,7 @@ namespace Dalvafen.FreeShapeButton{
 				{
 					components.Dispose();
 				}
+				System.Drawing.ImageAnimator.StopAnimate(currentBmp, new EventHandler(OnFrameChanged));
 			}
 			base.Dispose(disposing);
 		}
@@ -912,6 +913,7 @@ namespace Dalvafen.FreeShapeButton{
 			if (bmp!=currentBmp)
 			{
 				//ビットマップが変わったとき
+				System.Drawing.ImageAnimator.StopAnimate(currentBmp, new EventHandler(OnFrameChanged));
 				currentBmp=bmp;
 				if (System.Drawing.ImageAnimator.CanAnimate(currentBmp))
 				{
@@ -924,8 +926,13 @@ namespace Dalvafen.FreeShapeButton{
 			if (!DesignMode && FitRegionToStateImage)
 			{
 				// A clone is assigned, so the region the form holds is a separate object from the
-				// entry kept in rgns.
-				Region=Common.GetRegion(rgns, State, Region).Clone();
+				// entry kept in rgns. It is assigned only when the shape differs, since a new
+				// Region redraws the form.
+				Region rgn=Common.GetRegion(rgns, State, Region);
+				if (Region==null || !rgn.Equals(Region, pe.Graphics))
+				{
+					Region=rgn.Clone();
+				}
 			}
 			else if (Region!=null)
 			{
@@ -935,13 +942,18 @@ namespace Dalvafen.FreeShapeButton{
 			}
 			
 			//BackColorで背景を塗る
-			pe.Graphics.FillRectangle(new SolidBrush(BackColor), ClientRectangle);
+			using (SolidBrush brush=new SolidBrush(BackColor))
+			{
+				pe.Graphics.FillRectangle(brush, ClientRectangle);
+			}
 
 			//BackgroundImageを背景に敷く
 			if (BackgroundImage!=null)
 			{
-				pe.Graphics.FillRectangle(new TextureBrush(BackgroundImage),
-					ClientRectangle);
+				using (TextureBrush brush=new TextureBrush(BackgroundImage))
+				{
+					pe.Graphics.FillRectangle(brush, ClientRectangle);
+				}
 			}
 				
 			//イメージを描画

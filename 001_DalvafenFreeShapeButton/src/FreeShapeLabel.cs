@@ -38,6 +38,7 @@ namespace Dalvafen.FreeShapeButton {
 				if(components!=null) {
 					components.Dispose();
 				}
+				ImageAnimator.StopAnimate(this.currentBmp,new EventHandler(this.OnFrameChanged));
 			}
 			base.Dispose(disposing);
 		}
@@ -456,6 +457,7 @@ namespace Dalvafen.FreeShapeButton {
 			// Animation is started only when the shown bitmap changes, so each bitmap is
 			// registered with ImageAnimator once per switch rather than on every paint.
 			if(bmp!=this.currentBmp) {
+				ImageAnimator.StopAnimate(this.currentBmp,new EventHandler(this.OnFrameChanged));
 				this.currentBmp=bmp;
 				if(ImageAnimator.CanAnimate(this.currentBmp)) {
 					ImageAnimator.Animate(this.currentBmp,new EventHandler(this.OnFrameChanged));
@@ -465,15 +467,22 @@ namespace Dalvafen.FreeShapeButton {
 			if(this.FitRegionToStateImage) {
 				Region region=Common.GetRegion(this.rgns,this.State,this.Region);
 				// The control gets a clone, so the cached per-state region in rgns stays its own
-				// object.
-				this.Region=(Region)region.Clone();
+				// object. It is assigned only when the shape differs, since a new Region redraws
+				// the control.
+				if(this.Region==null || !region.Equals(this.Region,pe.Graphics)) {
+					this.Region=(Region)region.Clone();
+				}
 			} else if(this.Region!=null) {
 				this.Region=null;
 			}
 
-			pe.Graphics.FillRectangle(new SolidBrush(this.BackColor),this.ClientRectangle);
+			using(SolidBrush brush=new SolidBrush(this.BackColor)) {
+				pe.Graphics.FillRectangle(brush,this.ClientRectangle);
+			}
 			if(this.BackgroundImage!=null) {
-				pe.Graphics.FillRectangle(new TextureBrush(this.BackgroundImage),this.ClientRectangle);
+				using(TextureBrush brush=new TextureBrush(this.BackgroundImage)) {
+					pe.Graphics.FillRectangle(brush,this.ClientRectangle);
+				}
 			}
 
 			// DrawStateImage is read as a bit mask indexed by the integer value of State. A value
@@ -505,7 +514,9 @@ namespace Dalvafen.FreeShapeButton {
 				rect=Common.GetDrawRect(this.ClientRectangle,ContentAlignment.MiddleCenter,new Size(1,1),
 					this.TextAlign,pe.Graphics.MeasureString(this.Text,this.Font),this.RightToLeft);
 				if(this.Enabled) {
-					pe.Graphics.DrawString(this.Text,this.Font,new SolidBrush(this.ForeColor),rect);
+					using(SolidBrush brush=new SolidBrush(this.ForeColor)) {
+						pe.Graphics.DrawString(this.Text,this.Font,brush,rect);
+					}
 					if(this.Focused) {
 						ControlPaint.DrawFocusRectangle(pe.Graphics,
 							new Rectangle((int)rect.X-1,(int)rect.Y-1,(int)rect.Width+4,(int)rect.Height+4));

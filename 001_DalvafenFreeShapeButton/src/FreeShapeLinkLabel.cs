@@ -53,6 +53,7 @@ namespace Dalvafen.FreeShapeButton
 				{
 					components.Dispose();
 				}
+				ImageAnimator.StopAnimate(currentBmp, new EventHandler(OnFrameChanged));
 			}
 			base.Dispose(disposing);
 		}
@@ -157,6 +158,7 @@ namespace Dalvafen.FreeShapeButton
 			{
 				// A value other than "yes", "no" or "hover" also yields SystemDefault.
 				string str = (string) registryKey.GetValue("Anchor Underline");
+				registryKey.Close();
 				if (str != null)
 				{
 					if (str == "yes")
@@ -829,6 +831,7 @@ namespace Dalvafen.FreeShapeButton
 			// with ImageAnimator once per switch.
 			if (bmp != currentBmp)
 			{
+				ImageAnimator.StopAnimate(currentBmp, new EventHandler(OnFrameChanged));
 				currentBmp = bmp;
 				if (ImageAnimator.CanAnimate(currentBmp))
 				{
@@ -839,19 +842,30 @@ namespace Dalvafen.FreeShapeButton
 			if (FitRegionToStateImage)
 			{
 				// The region is cloned so that the control owns its own copy and the shared entry
-				// in rgns is not replaced.
-				Region = Common.GetRegion(rgns, State, Region).Clone();
+				// in rgns is not replaced. It is assigned only when the shape differs, since a new
+				// Region redraws the control.
+				Region rgn = Common.GetRegion(rgns, State, Region);
+				if (Region == null || !rgn.Equals(Region, pe.Graphics))
+				{
+					Region = rgn.Clone();
+				}
 			}
 			else if (Region != null)
 			{
 				Region = null;
 			}
 
-			pe.Graphics.FillRectangle(new SolidBrush(BackColor), ClientRectangle);
+			using (SolidBrush brush = new SolidBrush(BackColor))
+			{
+				pe.Graphics.FillRectangle(brush, ClientRectangle);
+			}
 
 			if (BackgroundImage != null)
 			{
-				pe.Graphics.FillRectangle(new TextureBrush(BackgroundImage), ClientRectangle);
+				using (TextureBrush brush = new TextureBrush(BackgroundImage))
+				{
+					pe.Graphics.FillRectangle(brush, ClientRectangle);
+				}
 			}
 			// DrawStateImage is read as a bit mask indexed by the State value: the picture is
 			// drawn only when bit (int)State is set. With State at 2, the mask 0b0100 draws the
@@ -891,8 +905,11 @@ namespace Dalvafen.FreeShapeButton
 				rect = Common.GetDrawRect(ClientRectangle, ContentAlignment.MiddleCenter, new System.Drawing.Size(1, 1), TextAlign, pe.Graphics.MeasureString(Text, Font), RightToLeft);
 				if (Enabled)
 				{
-					font = new Font(Font, GetFontStyle());
-					pe.Graphics.DrawString(Text, font, new SolidBrush(linkColor), rect);
+					using (font = new Font(Font, GetFontStyle()))
+					using (SolidBrush brush = new SolidBrush(linkColor))
+					{
+						pe.Graphics.DrawString(Text, font, brush, rect);
+					}
 					if (Focused)
 					{
 						// The focus rectangle is widened beyond the measured text so that it does

@@ -46,6 +46,7 @@ namespace Dalvafen.FreeShapeButton {
         if (components != null) {
           components.Dispose();
         }
+        ImageAnimator.StopAnimate(currentBmp, new EventHandler(OnFrameChanged));
       }
       base.Dispose(disposing);
     }
@@ -434,6 +435,7 @@ namespace Dalvafen.FreeShapeButton {
       }
       Bitmap nb = Common.GetBitmap(bmps, State, currentBmp);
       if (nb != currentBmp) {
+        ImageAnimator.StopAnimate(currentBmp, new EventHandler(OnFrameChanged));
         currentBmp = nb;
         // Animated images register OnFrameChanged, which repaints the region for each new frame.
         if (ImageAnimator.CanAnimate(currentBmp)) {
@@ -442,15 +444,22 @@ namespace Dalvafen.FreeShapeButton {
       }
       ImageAnimator.UpdateFrames();
       // The region is cloned so the control never shares the cached Region object kept in rgns.
+      // It is assigned only when the shape differs, since a new Region redraws the control.
       if (FitRegionToStateImage) {
-        Region = Common.GetRegion(rgns, State, Region).Clone();
+        Region rgn = Common.GetRegion(rgns, State, Region);
+        if (Region == null || !rgn.Equals(Region, pe.Graphics)) {
+          Region = rgn.Clone();
+        }
       } else if (Region != null) {
         Region = null;
       }
-      pe.Graphics.FillRectangle(new SolidBrush(BackColor), this.ClientRectangle);
+      using (SolidBrush brush = new SolidBrush(BackColor)) {
+        pe.Graphics.FillRectangle(brush, this.ClientRectangle);
+      }
       if (BackgroundImage != null) {
-        pe.Graphics.FillRectangle(new TextureBrush(BackgroundImage),
-            this.ClientRectangle);
+        using (TextureBrush brush = new TextureBrush(BackgroundImage)) {
+          pe.Graphics.FillRectangle(brush, this.ClientRectangle);
+        }
       }
       // DrawStateImage holds one bit per State value. For example, Hover is 1, so Hover is drawn
       // when bit 1 (0x02) is set.

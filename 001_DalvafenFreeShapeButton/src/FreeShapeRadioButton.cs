@@ -58,12 +58,13 @@ public class FreeShapeRadioButton : RadioButton
     ///<param name="disposing">マネージ リソースが破棄される場合 true、破棄されない場合は false です。</param>
     protected override void Dispose(bool disposing)
     {
-        // Only the designer container is disposed here. Bitmaps, regions and fonts that were
-        // assigned are not disposed by this method.
+        // Only the designer container is disposed here, and the shown bitmap's animation is
+        // stopped. Bitmaps, regions and fonts that were assigned are not disposed by this method.
         if(disposing){
             if(components != null){
                 components.Dispose();
             }
+            ImageAnimator.StopAnimate(currentBmp, new EventHandler(OnFrameChanged));
         }
         base.Dispose(disposing);
     }
@@ -688,6 +689,7 @@ public class FreeShapeRadioButton : RadioButton
         // Animation is registered only when the shown bitmap changes, so each image is handed to
         // ImageAnimator once per switch rather than once per paint.
         if(currentBitmap != currentBmp){
+            ImageAnimator.StopAnimate(currentBmp, new EventHandler(OnFrameChanged));
             currentBmp = currentBitmap;
             //アニメーションイメージの場合
             if(ImageAnimator.CanAnimate(currentBmp)){
@@ -698,10 +700,14 @@ public class FreeShapeRadioButton : RadioButton
 
         if(Appearance == Appearance.Normal){ //通常描画
             //コントロールの背景色を塗りつぶします。（透過色もサポートします）
-            pe.Graphics.FillRectangle(new SolidBrush(this.BackColor), this.ClientRectangle);
+            using(SolidBrush brush = new SolidBrush(this.BackColor)){
+                pe.Graphics.FillRectangle(brush, this.ClientRectangle);
+            }
             //背景にテクスチャがあれば、それも塗りつぶします
             if(this.BackgroundImage != null){
-                pe.Graphics.FillRectangle(new TextureBrush(this.BackgroundImage), this.ClientRectangle);
+                using(TextureBrush brush = new TextureBrush(this.BackgroundImage)){
+                    pe.Graphics.FillRectangle(brush, this.ClientRectangle);
+                }
             }
             //ボタンに画像イメージがあれば描画する
             if(Image != null){
@@ -727,18 +733,26 @@ public class FreeShapeRadioButton : RadioButton
             //リージョンを状態イメージに合わせる
             if(FitRegionToStateImage){
                 // The stored region is cloned before it is given to the control, so the control
-                // gets its own copy of the array entry.
-                this.Region = Common.GetRegion(rgns, this.State, this.Region).Clone();
+                // gets its own copy of the array entry. It is assigned only when the shape
+                // differs, since a new Region redraws the control.
+                Region rgn = Common.GetRegion(rgns, this.State, this.Region);
+                if(this.Region == null || !rgn.Equals(this.Region, pe.Graphics)){
+                    this.Region = rgn.Clone();
+                }
             }
             else if(this.Region != null){
                 this.Region = null;
             }
 
             //コントロールの背景色を塗りつぶします。（透過色もサポートします）
-            pe.Graphics.FillRectangle(new SolidBrush(this.BackColor), this.ClientRectangle);
+            using(SolidBrush brush = new SolidBrush(this.BackColor)){
+                pe.Graphics.FillRectangle(brush, this.ClientRectangle);
+            }
             //背景にテクスチャがあれば、それも塗りつぶします
             if(this.BackgroundImage != null){
-                pe.Graphics.FillRectangle(new TextureBrush(this.BackgroundImage), this.ClientRectangle);
+                using(TextureBrush brush = new TextureBrush(this.BackgroundImage)){
+                    pe.Graphics.FillRectangle(brush, this.ClientRectangle);
+                }
             }
 
             //状態イメージ描画
@@ -772,7 +786,9 @@ public class FreeShapeRadioButton : RadioButton
             ContentAlignment currentAlign = (Appearance == Appearance.Button) ? ContentAlignment.MiddleCenter : this.CheckAlign;
             RectangleF drawRect = Common.GetDrawRect(ClientRectangle, currentAlign, currentBmp.Size, this.TextAlign, pe.Graphics.MeasureString(Text, Font), RightToLeft);
             if(this.Enabled){
-                pe.Graphics.DrawString(this.Text, Font, new SolidBrush(ForeColor), drawRect);
+                using(SolidBrush brush = new SolidBrush(ForeColor)){
+                    pe.Graphics.DrawString(this.Text, Font, brush, drawRect);
+                }
                 //Focusedの場合、フォーカス矩形を表示する
                 if(this.Focused){
                     // The focus rectangle extends 1 pixel to the left of and above the text and 4

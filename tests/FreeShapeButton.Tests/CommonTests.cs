@@ -114,15 +114,19 @@ namespace FreeShapeTests
 				Size.Empty, ContentAlignment.BottomRight, text, RightToLeft.No));
 		}
 
+		/// <summary>Two frames of 4x4 pixels, 100 ms each: red, then blue.</summary>
+		static Bitmap Gif()
+		{
+			return new Bitmap(new MemoryStream(Convert.FromBase64String(
+				"R0lGODlhBAAEAPAAAP8AAAAA/yH/C05FVFNDQVBFMi4wAwEAAAAh+QQACgAAACwAAAAABAAEAAACCgQIECBAgAABAgUAIfkEAAoAAAAsAAAAAAQABAAAAgpMmDBhwoQJEyYFADs=")));
+		}
+
 		[Fact]
 		public void AnimatedStateImageAdvancesAFrameOnEachPaint()
 		{
 			Ui.Run(() =>
 			{
-				// Two frames of 4x4 pixels: red, then blue.
-				var gif = new Bitmap(new MemoryStream(Convert.FromBase64String(
-					"R0lGODlhBAAEAPAAAP8AAAAA/yH/C05FVFNDQVBFMi4wAwEAAAAh+QQACgAAACwAAAAABAAEAAACCgQIECBAgAABAgUAIfkEAAoAAAAsAAAAAAQABAAAAgpMmDBhwoQJEyYFADs=")));
-				var button = new FreeShapeButton { Size = new Size(4, 4), NormalImage = gif };
+				var button = new FreeShapeButton { Size = new Size(4, 4), NormalImage = Gif() };
 				var form = new Form();
 				form.Controls.Add(button);
 				Ui.Show(form);
@@ -133,6 +137,32 @@ namespace FreeShapeTests
 				Assert.NotEqual(first, shot.GetPixel(1, 1));
 				button.DrawToBitmap(shot, new Rectangle(0, 0, 4, 4));
 				Assert.Equal(first, shot.GetPixel(1, 1));
+			});
+		}
+
+		[Fact]
+		public void AnimationOfAStateImageNoLongerShownStops()
+		{
+			Ui.Run(() =>
+			{
+				var box = new FreeShapeCheckBox
+				{
+					Appearance = Appearance.Button,
+					Size = new Size(4, 4),
+					NormalUncheckedImage = Gif(),
+					NormalCheckedImage = Ui.Image(4, 4, Color.Lime),
+				};
+				var form = new Form();
+				form.Controls.Add(box);
+				Ui.Show(form);
+				int paints = 0;
+				box.Paint += (s, e) => paints++;
+				box.Checked = true;
+				Ui.Paint(box);
+				paints = 0;
+				for (DateTime end = DateTime.Now.AddMilliseconds(400); DateTime.Now < end; )
+					Ui.Pump();
+				Assert.Equal(0, paints);
 			});
 		}
 	}

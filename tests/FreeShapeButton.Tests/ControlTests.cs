@@ -183,10 +183,15 @@ namespace FreeShapeTests
 					HoverImage = Ui.Image(40, 20, Color.Lime),
 					ActiveImage = Ui.Image(40, 20, Color.Blue),
 					HoverFont = HoverFont,
+					FitRegionToStateImage = true,
 				};
 				var changes = Record(label);
 				Ui.Show(Host(label));
 				Ui.SameColor(Color.Red, Ui.Paint(label).GetPixel(5, 5));
+				// A repaint in the same state keeps the region: a new one would redraw it again.
+				Region fitted = label.Region;
+				Ui.Paint(label);
+				Assert.Same(fitted, label.Region);
 				Ui.Raise(label, "OnMouseEnter", EventArgs.Empty);
 				Ui.SameColor(Color.Lime, Ui.Paint(label).GetPixel(5, 5));
 				Assert.Same(HoverFont, label.Font);
@@ -252,6 +257,9 @@ namespace FreeShapeTests
 				Ui.SameColor(Color.Red, Ui.Paint(panel).GetPixel(5, 5));
 				Assert.True(panel.Region.IsVisible(29, 19));
 				Assert.False(panel.Region.IsVisible(29, 20));
+				Region fitted = panel.Region;
+				Ui.Paint(panel);
+				Assert.Same(fitted, panel.Region);
 				Ui.Raise(panel, "OnMouseEnter", EventArgs.Empty);
 				Ui.SameColor(Color.Lime, Ui.Paint(panel).GetPixel(5, 5));
 				Assert.False(panel.Region.IsVisible(29, 19));
