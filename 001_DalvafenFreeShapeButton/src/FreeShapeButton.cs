@@ -36,7 +36,7 @@ namespace Dalvafen.FreeShapeButton {
 		/// <summary>
 		/// Backing delegate for StateChanged. Add and remove are synchronized on this instance.
 		/// </summary>
-		private StateChangedEventHandler	f = null;
+		private StateChangedEventHandler	stateChanged = null;
 		private State	state = State.Normal;
 		private DrawStateImage	drawStateImage = DrawStateImage.Always;
 		private bool	fitRegionToStateImage = false;
@@ -138,14 +138,14 @@ namespace Dalvafen.FreeShapeButton {
 
 		public event StateChangedEventHandler StateChanged {
 			[MethodImpl(MethodImplOptions.Synchronized)]
-			add { this.f += value; }
+			add { this.stateChanged += value; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
-			remove { this.f -= value; }
+			remove { this.stateChanged -= value; }
 		}
 
 		protected virtual void OnStateChanged(StateChangedEventArgs se) {
-			if ( f != null ) {
-				f(this, se);
+			if ( stateChanged != null ) {
+				stateChanged(this, se);
 			}
 		}
 

@@ -1030,23 +1030,23 @@ namespace Dalvafen.FreeShapeButton
 			// Each per-state value is pushed into the base property only when it differs. The
 			// SetByMyself flag tells the overridden setter that this change comes from painting,
 			// so the user's normal value is kept.
-			Font oldfont = Common.GetFont( fonts, State, Font, normalFont );
-			if( oldfont != Font )
+			Font font = Common.GetFont( fonts, State, Font, normalFont );
+			if( font != Font )
 			{
 				fontSetByMyself = true;
-				Font = oldfont;
+				Font = font;
 			}
-			Color oldcolor = Common.GetColor( foreColors, State, ForeColor, normalForeColor );
-			if( oldcolor != ForeColor )
+			Color color = Common.GetColor( foreColors, State, ForeColor, normalForeColor );
+			if( color != ForeColor )
 			{
 				foreColorSetByMyself = true;
-				ForeColor = oldcolor;
+				ForeColor = color;
 			}
-			oldcolor = Common.GetColor( backColors, State, BackColor, normalBackColor );
-			if( oldcolor != BackColor )
+			color = Common.GetColor( backColors, State, BackColor, normalBackColor );
+			if( color != BackColor )
 			{
 				backColorSetByMyself = true;
-				BackColor = oldcolor;
+				BackColor = color;
 			}
 			base.OnPaint( pe );
 

@@ -410,22 +410,22 @@ namespace Dalvafen.FreeShapeButton {
         base.OnPaint(pe);
         return;
       }
-      Font nfap = Common.GetFont(fonts, State, Font, normalFont);
+      Font font = Common.GetFont(fonts, State, Font, normalFont);
       // Font, ForeColor and BackColor are assigned only on change, since each assignment can
       // trigger another invalidate.
-      if (nfap != Font) {
+      if (font != Font) {
         fontSetByMyself = true;
-        Font = nfap;
+        Font = font;
       }
-      Color nfcp = Common.GetColor(foreColors, State, ForeColor, normalForeColor);
-      if (nfcp != ForeColor) {
+      Color color = Common.GetColor(foreColors, State, ForeColor, normalForeColor);
+      if (color != ForeColor) {
         foreColorSetByMyself = true;
-        ForeColor = nfcp;
+        ForeColor = color;
       }
-      nfcp = Common.GetColor(backColors, State, BackColor, normalBackColor);
-      if (nfcp != BackColor) {
+      color = Common.GetColor(backColors, State, BackColor, normalBackColor);
+      if (color != BackColor) {
         backColorSetByMyself = true;
-        BackColor = nfcp;
+        BackColor = color;
       }
       base.OnPaint(pe);
       // Without a normal image the control paints like a plain panel with only the font and colour
@@ -433,10 +433,10 @@ namespace Dalvafen.FreeShapeButton {
       if (NormalImage == null) {
         return;
       }
-      Bitmap nb = Common.GetBitmap(bmps, State, currentBmp);
-      if (nb != currentBmp) {
+      Bitmap bmp = Common.GetBitmap(bmps, State, currentBmp);
+      if (bmp != currentBmp) {
         ImageAnimator.StopAnimate(currentBmp, new EventHandler(OnFrameChanged));
-        currentBmp = nb;
+        currentBmp = bmp;
         // Animated images register OnFrameChanged, which repaints the region for each new frame.
         if (ImageAnimator.CanAnimate(currentBmp)) {
           ImageAnimator.Animate(currentBmp, new EventHandler(OnFrameChanged));

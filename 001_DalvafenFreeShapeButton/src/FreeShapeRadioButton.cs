@@ -40,7 +40,7 @@ public class FreeShapeRadioButton : RadioButton
     Color normalBackColor = Color.Empty;
     bool backColorSetByMyself = false;
     DrawStateImage drawStateImage = DrawStateImage.Always;
-    StateChangedEventHandler StatusChangedEvent;
+    StateChangedEventHandler stateChanged;
     State state = State.Normal;
     bool fitRegionToStateImage = false;
     bool spacePressed = false;
@@ -170,11 +170,11 @@ public class FreeShapeRadioButton : RadioButton
         // cannot lose a handler.
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         add{
-            StatusChangedEvent += value;
+            stateChanged += value;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         remove{
-            StatusChangedEvent -= value;
+            stateChanged -= value;
         }
     }
 
@@ -184,8 +184,8 @@ public class FreeShapeRadioButton : RadioButton
     /// <param name='se'>StateChangedイベントに関連した情報を含んだStateChangedEventArgs</param>
     protected virtual void OnStateChanged(StateChangedEventArgs se){
         // The null check is needed because the event has no handlers until one is added.
-        if(StatusChangedEvent != null){
-            StatusChangedEvent(this, se);
+        if(stateChanged != null){
+            stateChanged(this, se);
         }
     }
 
