@@ -357,7 +357,7 @@ namespace Dalvafen.FreeShapeButton
 			if (checkSize.Height > 0)
 				rc.Inflate(-MARGIN, -MARGIN);
 
-			float x = (float)rc.Left;
+			float x = rc.Left;
 			switch (align)
 			{
 				case ContentAlignment.TopCenter:
@@ -371,7 +371,7 @@ namespace Dalvafen.FreeShapeButton
 					x = rc.Right - size.Width;
 					break;
 			}
-			float y = (float)rc.Top;
+			float y = rc.Top;
 			switch (align)
 			{
 				case ContentAlignment.MiddleLeft:

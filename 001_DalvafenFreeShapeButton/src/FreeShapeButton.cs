@@ -670,7 +670,7 @@ namespace Dalvafen.FreeShapeButton {
 				// Region redraws the control.
 				Region rgn = Common.GetRegion(this.rgns, this.State, this.Region);
 				if ( this.Region == null || rgn.Equals(this.Region, pe.Graphics) == false ) {
-					this.Region = (Region)rgn.Clone();
+					this.Region = rgn.Clone();
 				}
 			}
 			else if ( this.Region != null ) {

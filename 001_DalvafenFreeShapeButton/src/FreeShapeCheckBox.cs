@@ -959,10 +959,9 @@ namespace Dalvafen.FreeShapeButton
 				if( !FitRegionToStateImage )
 				{
 					//画像にあわせないなら、現在の座標がコントロールの矩形内にあるかを調べる
-					Rectangle crect = ClientRectangle;
 					// Containment is compared before and after the move, so a repaint happens only
 					// when the pointer crosses the edge, not on every move.
-					bool old = crect.Contains( mousePoint );
+					bool old = ClientRectangle.Contains( mousePoint );
 					mousePoint.X = me.X;
 					mousePoint.Y = me.Y;
 					if( old != ClientRectangle.Contains( mousePoint ) )

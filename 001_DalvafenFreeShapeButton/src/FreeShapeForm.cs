@@ -390,9 +390,8 @@ namespace Dalvafen.FreeShapeButton{
 			{
 				if ( value && Created)
 				{
-					Size maxSize=Common.MaxSize(new Size(8, 8),
+					ClientSize=Common.MaxSize(new Size(8, 8),
 						bmps);
-					ClientSize=maxSize;
 				}
 			}
 		}

@@ -470,7 +470,7 @@ namespace Dalvafen.FreeShapeButton {
 				// object. It is assigned only when the shape differs, since a new Region redraws
 				// the control.
 				if(this.Region==null || !region.Equals(this.Region,pe.Graphics)) {
-					this.Region=(Region)region.Clone();
+					this.Region=region.Clone();
 				}
 			} else if(this.Region!=null) {
 				this.Region=null;

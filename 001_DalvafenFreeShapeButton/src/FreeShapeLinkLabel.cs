@@ -151,9 +151,8 @@ namespace Dalvafen.FreeShapeButton
 
 		private LinkBehavior GetLinkBehavior()
 		{
-			RegistryKey registryKey = Registry.CurrentUser;
 			// Returns null when the key is missing. The null case falls through to SystemDefault.
-			registryKey = registryKey.OpenSubKey(@"Software\Microsoft\Internet Explorer\Main");
+			RegistryKey registryKey = Registry.CurrentUser.OpenSubKey(@"Software\Microsoft\Internet Explorer\Main");
 			if (registryKey != null)
 			{
 				// A value other than "yes", "no" or "hover" also yields SystemDefault.

@@ -596,8 +596,7 @@ public class FreeShapeRadioButton : RadioButton
             // A repaint is requested only when the pointer crosses the hit area's edge. Moves that
             // stay inside or outside cause no repaint.
             if(!FitRegionToStateImage){ //リージョンがコントロールのClient領域と一致するとき
-                Rectangle rect = this.ClientRectangle;
-                bool oldIsInside = rect.Contains(mousePoint);
+                bool oldIsInside = this.ClientRectangle.Contains(mousePoint);
                 mousePoint.X = me.X;
                 mousePoint.Y = me.Y;
                 if(oldIsInside != this.ClientRectangle.Contains(mousePoint)){
