@@ -102,21 +102,21 @@ namespace Dalvafen.FreeShapeButton
 			switch (state)
 			{
 				case State.Hover:
-					font = fonts[1];
+					font = fonts[(int)State.Hover];
 					break;
 				case State.Active:
-					font = (fonts[2] != null ? fonts[2] : 
-						(fonts[4] != null ? fonts[4] : 
-						(fonts[5] != null ? fonts[5] : fonts[1])));
+					font = (fonts[(int)State.Active] != null ? fonts[(int)State.Active] : 
+						(fonts[(int)State.Focused] != null ? fonts[(int)State.Focused] : 
+						(fonts[(int)State.DefaultButton] != null ? fonts[(int)State.DefaultButton] : fonts[(int)State.Hover])));
 					break;
 				case State.Disabled:
-					font = fonts[3];
+					font = fonts[(int)State.Disabled];
 					break;
 				case State.Focused:
-					font = (fonts[4] != null ? fonts[4] : fonts[5]);
+					font = (fonts[(int)State.Focused] != null ? fonts[(int)State.Focused] : fonts[(int)State.DefaultButton]);
 					break;
 				case State.DefaultButton:
-					font = (fonts[5] != null ? fonts[5] : fonts[4]);
+					font = (fonts[(int)State.DefaultButton] != null ? fonts[(int)State.DefaultButton] : fonts[(int)State.Focused]);
 					break;
 			}
 			// Only Hover keeps the current font when it has no entry, so the look does not change
@@ -135,21 +135,21 @@ namespace Dalvafen.FreeShapeButton
 			switch (state)
 			{
 				case State.Hover:
-					color = colors[1];
+					color = colors[(int)State.Hover];
 					break;
 				case State.Active:
-					color = (colors[2] != Color.Empty ? colors[2] : 
-						(colors[4] != Color.Empty ? colors[4] : 
-						(colors[5] != Color.Empty ? colors[5] : colors[1])));
+					color = (colors[(int)State.Active] != Color.Empty ? colors[(int)State.Active] : 
+						(colors[(int)State.Focused] != Color.Empty ? colors[(int)State.Focused] : 
+						(colors[(int)State.DefaultButton] != Color.Empty ? colors[(int)State.DefaultButton] : colors[(int)State.Hover])));
 					break;
 				case State.Disabled:
-					color = colors[3];
+					color = colors[(int)State.Disabled];
 					break;
 				case State.Focused:
-					color = (colors[4] != Color.Empty ? colors[4] : colors[5]);
+					color = (colors[(int)State.Focused] != Color.Empty ? colors[(int)State.Focused] : colors[(int)State.DefaultButton]);
 					break;
 				case State.DefaultButton:
-					color = (colors[5] != Color.Empty ? colors[5] : colors[4]);
+					color = (colors[(int)State.DefaultButton] != Color.Empty ? colors[(int)State.DefaultButton] : colors[(int)State.Focused]);
 					break;
 			}
 			return color != Color.Empty ? color : 
@@ -159,60 +159,60 @@ namespace Dalvafen.FreeShapeButton
 		internal static Bitmap GetBitmap(Bitmap[] bmps, State state, Bitmap currentBmp)
 		{
 			if (currentBmp == null )
-				currentBmp = bmps[0];
+				currentBmp = bmps[(int)State.Normal];
 
 			Bitmap bitmap = null;
 			switch (state)
 			{
 				case State.Hover:
-					bitmap = bmps[1];
+					bitmap = bmps[(int)State.Hover];
 					break;
 				case State.Active:
-					bitmap = (bmps[2] != null ? bmps[2] : 
-						(bmps[4] != null ? bmps[4] : 
-						(bmps[5] != null ? bmps[5] : bmps[1])));
+					bitmap = (bmps[(int)State.Active] != null ? bmps[(int)State.Active] : 
+						(bmps[(int)State.Focused] != null ? bmps[(int)State.Focused] : 
+						(bmps[(int)State.DefaultButton] != null ? bmps[(int)State.DefaultButton] : bmps[(int)State.Hover])));
 					break;
 				case State.Disabled:
-					bitmap = bmps[3];
+					bitmap = bmps[(int)State.Disabled];
 					break;
 				case State.Focused:
-					bitmap = (bmps[4] != null ? bmps[4] : bmps[5]);
+					bitmap = (bmps[(int)State.Focused] != null ? bmps[(int)State.Focused] : bmps[(int)State.DefaultButton]);
 					break;
 				case State.DefaultButton:
-					bitmap = (bmps[5] != null ? bmps[5] : bmps[4]);
+					bitmap = (bmps[(int)State.DefaultButton] != null ? bmps[(int)State.DefaultButton] : bmps[(int)State.Focused]);
 					break;
 			}
 			// Any state without a bitmap, including Normal, uses index 0.
-			return bitmap != null ? bitmap : bmps[0];
+			return bitmap != null ? bitmap : bmps[(int)State.Normal];
 		}
 
 		internal static Region GetRegion(Region[] rgns, State state, Region currentRgn)
 		{
 			if (currentRgn == null)
-				currentRgn = rgns[0];
+				currentRgn = rgns[(int)State.Normal];
 
 			Region rgn = null;
 			switch (state)
 			{
 				case State.Hover:
-					rgn = rgns[1];
+					rgn = rgns[(int)State.Hover];
 					break;
 				case State.Active:
-					rgn = rgns[2] != null ? rgns[2] : 
-						(rgns[4] != null ? rgns[4] : 
-						(rgns[5] != null ? rgns[5] : rgns[1]));
+					rgn = rgns[(int)State.Active] != null ? rgns[(int)State.Active] : 
+						(rgns[(int)State.Focused] != null ? rgns[(int)State.Focused] : 
+						(rgns[(int)State.DefaultButton] != null ? rgns[(int)State.DefaultButton] : rgns[(int)State.Hover]));
 					break;
 				case State.Disabled:
-					rgn = rgns[3];
+					rgn = rgns[(int)State.Disabled];
 					break;
 				case State.Focused:
-					rgn = rgns[4] != null ? rgns[4] : rgns[5];
+					rgn = rgns[(int)State.Focused] != null ? rgns[(int)State.Focused] : rgns[(int)State.DefaultButton];
 					break;
 				case State.DefaultButton:
-					rgn = rgns[5] != null ? rgns[5] : rgns[4];
+					rgn = rgns[(int)State.DefaultButton] != null ? rgns[(int)State.DefaultButton] : rgns[(int)State.Focused];
 					break;
 			}
-			return rgn != null ? rgn : rgns[0];
+			return rgn != null ? rgn : rgns[(int)State.Normal];
 		}
 
 		/// <summary>

@@ -18,20 +18,20 @@ namespace Dalvafen.FreeShapeButton {
 		private bool	mouseDown = false;
 		private bool	mouseHover = false;
 		/// <summary>
-		/// Indexed by (int)State, so State values must stay within 0 to 5. rgns, fonts, foreColors
+		/// Indexed by (int)State and sized by State.Count. rgns, fonts, foreColors
 		/// and backColors use the same indexing.
 		/// </summary>
-		private Bitmap[]	bmps = new Bitmap[6];
+		private Bitmap[]	bmps = new Bitmap[(int)State.Count];
 		private Bitmap currentBmp = null;
-		private Region[]	rgns = new Region[6];
+		private Region[]	rgns = new Region[(int)State.Count];
 		private Font	normalFont = null;
-		private Font[]	fonts = new Font[6];
+		private Font[]	fonts = new Font[(int)State.Count];
 		private bool	fontSetByMyself = false;
 		private Color	normalForeColor = Color.Empty;
-		private Color[]	foreColors = new Color[6];
+		private Color[]	foreColors = new Color[(int)State.Count];
 		private bool	foreColorSetByMyself = false;
 		private Color	normalBackColor = Color.Empty;
-		private Color[]	backColors = new Color[6];
+		private Color[]	backColors = new Color[(int)State.Count];
 		private bool	backColorSetByMyself = false;
 		/// <summary>
 		/// Backing delegate for StateChanged. Add and remove are synchronized on this instance.

@@ -19,21 +19,21 @@ namespace Dalvafen.FreeShapeButton
 		/// Index 0 is normal, 1 hover, 2 active, 3 disabled and 4 focused, as used by the image
 		/// properties below.
 		/// </summary>
-		readonly Bitmap[]	bmpsUnchecked		= new Bitmap[ 6 ];	//オフ状態の状態イメージ
-		readonly Bitmap[]	bmpsChecked			= new Bitmap[ 6 ];	//オン状態の状態イメージ
-		readonly Bitmap[]	bmpsIndeterminate	= new Bitmap[ 6 ];	//不確定状態の状態イメージ
+		readonly Bitmap[]	bmpsUnchecked		= new Bitmap[ (int)State.Count ];	//オフ状態の状態イメージ
+		readonly Bitmap[]	bmpsChecked			= new Bitmap[ (int)State.Count ];	//オン状態の状態イメージ
+		readonly Bitmap[]	bmpsIndeterminate	= new Bitmap[ (int)State.Count ];	//不確定状態の状態イメージ
 
-		readonly Region[]	rgnsUnchecked		= new Region[ 6 ];	//オフ状態の状態リージョン
-		readonly Region[]	rgnsChecked			= new Region[ 6 ];	//オン状態の状態リージョン
-		readonly Region[]	rgnsIndeterminate	= new Region[ 6 ];	//不確定状態の状態リージョン
+		readonly Region[]	rgnsUnchecked		= new Region[ (int)State.Count ];	//オフ状態の状態リージョン
+		readonly Region[]	rgnsChecked			= new Region[ (int)State.Count ];	//オン状態の状態リージョン
+		readonly Region[]	rgnsIndeterminate	= new Region[ (int)State.Count ];	//不確定状態の状態リージョン
 
 		/// <summary>
 		/// Index 0 is not used here. The normal font and colours are held in normalFont,
 		/// normalForeColor and normalBackColor instead.
 		/// </summary>
-		readonly Font[]		fonts				= new Font[ 6 ];	//状態フォント
-		readonly Color[]	foreColors			= new Color[ 6 ];	//状態前景色
-		readonly Color[]	backColors			= new Color[ 6 ];	//状態背景色
+		readonly Font[]		fonts				= new Font[ (int)State.Count ];	//状態フォント
+		readonly Color[]	foreColors			= new Color[ (int)State.Count ];	//状態前景色
+		readonly Color[]	backColors			= new Color[ (int)State.Count ];	//状態背景色
 
 		private Point		mousePoint			= new Point( 0, 0 );//現在のマウス座標
 
@@ -309,11 +309,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsUnchecked[ 0 ];
+				return bmpsUnchecked[ (int)State.Normal ];
 			}
 			set
 			{
-				bmpsUnchecked[ 0 ] = value;
+				bmpsUnchecked[ (int)State.Normal ] = value;
 				// Every image change rebuilds the regions of all three check states.
 				SetRegions();
 				Invalidate();
@@ -327,11 +327,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsUnchecked[ 1 ];
+				return bmpsUnchecked[ (int)State.Hover ];
 			}
 			set
 			{
-				bmpsUnchecked[ 1 ] = value;
+				bmpsUnchecked[ (int)State.Hover ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -344,11 +344,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsUnchecked[ 2 ];
+				return bmpsUnchecked[ (int)State.Active ];
 			}
 			set
 			{
-				bmpsUnchecked[ 2 ] = value;
+				bmpsUnchecked[ (int)State.Active ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -361,11 +361,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsUnchecked[ 3 ];
+				return bmpsUnchecked[ (int)State.Disabled ];
 			}
 			set
 			{
-				bmpsUnchecked[ 3 ] = value;
+				bmpsUnchecked[ (int)State.Disabled ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -378,11 +378,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsUnchecked[ 4 ];
+				return bmpsUnchecked[ (int)State.Focused ];
 			}
 			set
 			{
-				bmpsUnchecked[ 4 ] = value;
+				bmpsUnchecked[ (int)State.Focused ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -395,11 +395,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsChecked[ 0 ];
+				return bmpsChecked[ (int)State.Normal ];
 			}
 			set
 			{
-				bmpsChecked[ 0 ] = value;
+				bmpsChecked[ (int)State.Normal ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -412,11 +412,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsChecked[ 1 ];
+				return bmpsChecked[ (int)State.Hover ];
 			}
 			set
 			{
-				bmpsChecked[ 1 ] = value;
+				bmpsChecked[ (int)State.Hover ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -429,11 +429,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsChecked[ 2 ];
+				return bmpsChecked[ (int)State.Active ];
 			}
 			set
 			{
-				bmpsChecked[ 2 ] = value;
+				bmpsChecked[ (int)State.Active ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -446,11 +446,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsChecked[ 3 ];
+				return bmpsChecked[ (int)State.Disabled ];
 			}
 			set
 			{
-				bmpsChecked[ 3 ] = value;
+				bmpsChecked[ (int)State.Disabled ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -463,11 +463,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsChecked[ 4 ];
+				return bmpsChecked[ (int)State.Focused ];
 			}
 			set
 			{
-				bmpsChecked[ 4 ] = value;
+				bmpsChecked[ (int)State.Focused ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -480,11 +480,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsIndeterminate[ 0 ];
+				return bmpsIndeterminate[ (int)State.Normal ];
 			}
 			set
 			{
-				bmpsIndeterminate[ 0 ] = value;
+				bmpsIndeterminate[ (int)State.Normal ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -497,11 +497,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsIndeterminate[ 1 ];
+				return bmpsIndeterminate[ (int)State.Hover ];
 			}
 			set
 			{
-				bmpsIndeterminate[ 1 ] = value;
+				bmpsIndeterminate[ (int)State.Hover ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -514,11 +514,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsIndeterminate[ 2 ];
+				return bmpsIndeterminate[ (int)State.Active ];
 			}
 			set
 			{
-				bmpsIndeterminate[ 2 ] = value;
+				bmpsIndeterminate[ (int)State.Active ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -531,11 +531,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsIndeterminate[ 3 ];
+				return bmpsIndeterminate[ (int)State.Disabled ];
 			}
 			set
 			{
-				bmpsIndeterminate[ 3 ] = value;
+				bmpsIndeterminate[ (int)State.Disabled ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -548,11 +548,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return bmpsIndeterminate[ 4 ];
+				return bmpsIndeterminate[ (int)State.Focused ];
 			}
 			set
 			{
-				bmpsIndeterminate[ 4 ] = value;
+				bmpsIndeterminate[ (int)State.Focused ] = value;
 				SetRegions();
 				Invalidate();
 			}
@@ -585,11 +585,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return fonts[ 1 ];
+				return fonts[ (int)State.Hover ];
 			}
 			set
 			{
-				fonts[ 1 ] = value;
+				fonts[ (int)State.Hover ] = value;
 				Invalidate();
 			}
 		}
@@ -601,11 +601,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return fonts[ 2 ];
+				return fonts[ (int)State.Active ];
 			}
 			set
 			{
-				fonts[ 2 ] = value;
+				fonts[ (int)State.Active ] = value;
 				Invalidate();
 			}
 		}
@@ -617,11 +617,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return fonts[ 3 ];
+				return fonts[ (int)State.Disabled ];
 			}
 			set
 			{
-				fonts[ 3 ] = value;
+				fonts[ (int)State.Disabled ] = value;
 				Invalidate();
 			}
 		}
@@ -633,11 +633,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return fonts[ 4 ];
+				return fonts[ (int)State.Focused ];
 			}
 			set
 			{
-				fonts[ 4 ] = value;
+				fonts[ (int)State.Focused ] = value;
 				Invalidate();
 			}
 		}
@@ -668,11 +668,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return foreColors[ 1 ];
+				return foreColors[ (int)State.Hover ];
 			}
 			set
 			{
-				foreColors[ 1 ] = value;
+				foreColors[ (int)State.Hover ] = value;
 				Invalidate();
 			}
 		}
@@ -683,14 +683,14 @@ namespace Dalvafen.FreeShapeButton
 		{
 			// Color.Empty means "not set", and in that case the value is left out of the designer
 			// code.
-			return foreColors[ 1 ] != Color.Empty;
+			return foreColors[ (int)State.Hover ] != Color.Empty;
 		}
 		/// <summary>
 		/// HoverForeColor を既定値にリセットします（デザイナで扱うためのメソッド）。
 		/// </summary>
 		public void ResetHoverForeColor()
 		{
-			foreColors[ 1 ] = Color.Empty;
+			foreColors[ (int)State.Hover ] = Color.Empty;
 		}
 		/// <summary>
 		/// アクティブ時の前景色を取得または設定します。
@@ -700,11 +700,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return foreColors[ 2 ];
+				return foreColors[ (int)State.Active ];
 			}
 			set
 			{
-				foreColors[ 2 ] = value;
+				foreColors[ (int)State.Active ] = value;
 				Invalidate();
 			}
 		}
@@ -713,14 +713,14 @@ namespace Dalvafen.FreeShapeButton
 		/// </summary>
 		public bool ShouldSerializeActiveForeColor()
 		{
-			return foreColors[ 2 ] != Color.Empty;
+			return foreColors[ (int)State.Active ] != Color.Empty;
 		}
 		/// <summary>
 		/// ActiveForeColor を既定値にリセットします（デザイナで扱うためのメソッド）。
 		/// </summary>
 		public void ResetActiveForeColor()
 		{
-			foreColors[ 2 ] = Color.Empty;
+			foreColors[ (int)State.Active ] = Color.Empty;
 		}
 		/// <summary>
 		/// フォーカス時の前景色を取得または設定します。
@@ -730,11 +730,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return foreColors[ 4 ];
+				return foreColors[ (int)State.Focused ];
 			}
 			set
 			{
-				foreColors[ 4 ] = value;
+				foreColors[ (int)State.Focused ] = value;
 				Invalidate();
 			}
 		}
@@ -743,14 +743,14 @@ namespace Dalvafen.FreeShapeButton
 		/// </summary>
 		public bool ShouldSerializeFocusedForeColor()
 		{
-			return foreColors[ 4 ] != Color.Empty;
+			return foreColors[ (int)State.Focused ] != Color.Empty;
 		}
 		/// <summary>
 		/// FocusedForeColor を既定値にリセットします（デザイナで扱うためのメソッド）。
 		/// </summary>
 		public void ResetFocusedForeColor()
 		{
-			foreColors[ 4 ] = Color.Empty;
+			foreColors[ (int)State.Focused ] = Color.Empty;
 		}
 		/// <summary>
 		/// 通常時の背景色を取得または設定します。
@@ -779,11 +779,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return backColors[ 1 ];
+				return backColors[ (int)State.Hover ];
 			}
 			set
 			{
-				backColors[ 1 ] = value;
+				backColors[ (int)State.Hover ] = value;
 				Invalidate();
 			}
 		}
@@ -792,14 +792,14 @@ namespace Dalvafen.FreeShapeButton
 		/// </summary>
 		public bool ShouldSerializeHoverBackColor()
 		{
-			return backColors[ 1 ] != Color.Empty;
+			return backColors[ (int)State.Hover ] != Color.Empty;
 		}
 		/// <summary>
 		/// HoverBackColor を既定値にリセットします（デザイナで扱うためのメソッド）。
 		/// </summary>
 		public void ResetHoverBackColor()
 		{
-			backColors[ 1 ] = Color.Empty;
+			backColors[ (int)State.Hover ] = Color.Empty;
 		}
 		/// <summary>
 		/// アクティブ時の背景色を取得または設定します。
@@ -809,11 +809,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return backColors[ 2 ];
+				return backColors[ (int)State.Active ];
 			}
 			set
 			{
-				backColors[ 2 ] = value;
+				backColors[ (int)State.Active ] = value;
 				Invalidate();
 			}
 		}
@@ -822,14 +822,14 @@ namespace Dalvafen.FreeShapeButton
 		/// </summary>
 		public bool ShouldSerializeActiveBackColor()
 		{
-			return backColors[ 2 ] != Color.Empty;
+			return backColors[ (int)State.Active ] != Color.Empty;
 		}
 		/// <summary>
 		/// ActiveBackColor を既定値にリセットします（デザイナで扱うためのメソッド）。
 		/// </summary>
 		public void ResetActiveBackColor()
 		{
-			backColors[ 2 ] = Color.Empty;
+			backColors[ (int)State.Active ] = Color.Empty;
 		}
 		/// <summary>
 		/// フォーカス時の背景色を取得または設定します。
@@ -839,11 +839,11 @@ namespace Dalvafen.FreeShapeButton
 		{
 			get
 			{
-				return backColors[ 4 ];
+				return backColors[ (int)State.Focused ];
 			}
 			set
 			{
-				backColors[ 4 ] = value;
+				backColors[ (int)State.Focused ] = value;
 				Invalidate();
 			}
 		}
@@ -852,14 +852,14 @@ namespace Dalvafen.FreeShapeButton
 		/// </summary>
 		public bool ShouldSerializeFocusedBackColor()
 		{
-			return backColors[ 4 ] != Color.Empty;
+			return backColors[ (int)State.Focused ] != Color.Empty;
 		}
 		/// <summary>
 		/// FocusedBackColor を既定値にリセットします（デザイナで扱うためのメソッド）。
 		/// </summary>
 		public void ResetFocusedBackColor()
 		{
-			backColors[ 4 ] = Color.Empty;
+			backColors[ (int)State.Focused ] = Color.Empty;
 		}
 		#endregion
 		#region 内部メソッド
@@ -1096,8 +1096,8 @@ namespace Dalvafen.FreeShapeButton
 				RectangleF r = Common.GetDrawRect( ClientRectangle, ContentAlignment.MiddleCenter, new Size( 0, 0 ), CheckAlign, currentBmp.Size, RightToLeft );
 				// When disabled and there is no disabled image for this check state, the normal
 				// image is drawn greyed in its place.
-				if( !Enabled && bmps[3] == null )
-					ControlPaint.DrawImageDisabled( pe.Graphics, bmps[ 0 ], (int)r.X, (int)r.Y, BackColor );
+				if( !Enabled && bmps[(int)State.Disabled] == null )
+					ControlPaint.DrawImageDisabled( pe.Graphics, bmps[ (int)State.Normal ], (int)r.X, (int)r.Y, BackColor );
 				else
 					pe.Graphics.DrawImage( currentBmp, r );
 			}
@@ -1124,8 +1124,8 @@ namespace Dalvafen.FreeShapeButton
 				//ボタンの画像を表示する
 				if( ( (int)DrawStateImage >> (int)State & 1 ) != 0 )
 				{
-					if( !Enabled && bmps[3] == null )
-						ControlPaint.DrawImageDisabled( pe.Graphics, bmps[ 0 ], 0, 0, BackColor );
+					if( !Enabled && bmps[(int)State.Disabled] == null )
+						ControlPaint.DrawImageDisabled( pe.Graphics, bmps[ (int)State.Normal ], 0, 0, BackColor );
 					else
 						pe.Graphics.DrawImage( currentBmp, 0, 0, currentBmp.Width, currentBmp.Height );
 				}

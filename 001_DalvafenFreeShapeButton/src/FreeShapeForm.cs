@@ -50,18 +50,18 @@ namespace Dalvafen.FreeShapeButton{
 		/// <summary>
 		/// イメージを格納する配列
 		/// </summary>
-		private Bitmap[] bmps=new Bitmap[6];
+		private Bitmap[] bmps=new Bitmap[(int)State.Count];
 		
 		/// <summary>
 		/// リージョンを格納する配列
 		/// </summary>
-		private Region[] rgns=new Region[6];
+		private Region[] rgns=new Region[(int)State.Count];
 
 		/// <summary>
 		/// フォントを格納する配列。
 		/// 0はなぜか使いませんが、統一上6要素にしていつでも参照できるように
 		/// </summary>
-		private Font[] fonts=new Font[6];
+		private Font[] fonts=new Font[(int)State.Count];
 		
 		/// <summary>
 		/// 通常状態のフォント。
@@ -78,13 +78,13 @@ namespace Dalvafen.FreeShapeButton{
 		/// 各状態の前景色を格納する配列。
 		/// 0はなぜか使いませんが、統一上6要素にしていつでも参照できるように
 		/// </summary>
-		private Color[] foreColors=new Color[6];
+		private Color[] foreColors=new Color[(int)State.Count];
 		
 		/// <summary>
 		/// 各状態の背景色を格納する配列。
 		/// 0はなぜか使いませんが、統一上6要素にしていつでも参照できるように
 		/// </summary>
-		private Color[] backColors=new Color[6];
+		private Color[] backColors=new Color[(int)State.Count];
 		
 		/// <summary>
 		/// 通常状態の前景色。

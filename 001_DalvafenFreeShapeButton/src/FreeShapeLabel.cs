@@ -16,13 +16,13 @@ namespace Dalvafen.FreeShapeButton {
 		/// Arrays are indexed by state: 0 normal, 1 hover, 2 active, 3 disabled, following the
 		/// property getters. A null or Empty entry means the state has no value of its own.
 		/// </summary>
-		private Bitmap[] bmps=new Bitmap[6];
-		private Region[] rgns=new Region[6];
+		private Bitmap[] bmps=new Bitmap[(int)State.Count];
+		private Region[] rgns=new Region[(int)State.Count];
 		private Bitmap currentBmp;
-		private Font[] fonts=new Font[6];
+		private Font[] fonts=new Font[(int)State.Count];
 		private Font normalFont;
 		private bool fontSetByMyself,foreColorSetByMyself,backColorSetByMyself;
-		private Color[] foreColors=new Color[6],backColors=new Color[6];
+		private Color[] foreColors=new Color[(int)State.Count],backColors=new Color[(int)State.Count];
 		private Color normalForeColor=Color.Empty,normalBackColor=Color.Empty;
 		private StateChangedEventHandler StateChangedEvent;
 		private State state;
@@ -158,9 +158,9 @@ namespace Dalvafen.FreeShapeButton {
 
 		[ Category("Appearance") , Description("通常時に表示されるイメージです。") , DefaultValue(null) ]
 		public Bitmap NormalImage {
-			get { return(this.bmps[0]); }
+			get { return(this.bmps[(int)State.Normal]); }
 			set {
-				this.bmps[0]=value;
+				this.bmps[(int)State.Normal]=value;
 				// Each image setter rebuilds the regions, since rgns is derived from bmps and the
 				// client size.
 				this.SetRegions();
@@ -170,9 +170,9 @@ namespace Dalvafen.FreeShapeButton {
 
 		[ Category("Appearance") , Description("マウス通過時に表示されるイメージです。") , DefaultValue(null) ]
 		public Bitmap HoverImage {
-			get { return(this.bmps[1]); }
+			get { return(this.bmps[(int)State.Hover]); }
 			set {
-				this.bmps[1]=value;
+				this.bmps[(int)State.Hover]=value;
 				this.SetRegions();
 				this.Invalidate();
 			}
@@ -180,9 +180,9 @@ namespace Dalvafen.FreeShapeButton {
 
 		[ Category("Appearance") , Description("アクティブ時に表示されるイメージです。") , DefaultValue(null) ]
 		public Bitmap ActiveImage {
-			get { return(this.bmps[2]); }
+			get { return(this.bmps[(int)State.Active]); }
 			set {
-				this.bmps[2]=value;
+				this.bmps[(int)State.Active]=value;
 				this.SetRegions();
 				this.Invalidate();
 			}
@@ -190,9 +190,9 @@ namespace Dalvafen.FreeShapeButton {
 
 		[ Category("Appearance") , Description("無効時に表示されるイメージです。") , DefaultValue(null) ]
 		public Bitmap DisabledImage {
-			get { return(this.bmps[3]); }
+			get { return(this.bmps[(int)State.Disabled]); }
 			set {
-				this.bmps[3]=value;
+				this.bmps[(int)State.Disabled]=value;
 				this.SetRegions();
 				this.Invalidate();
 			}
@@ -215,27 +215,27 @@ namespace Dalvafen.FreeShapeButton {
 
 		[ Category("Appearance") , Description("マウス通過時に表示されるフォントです。") , DefaultValue(null) ]
 		public Font HoverFont {
-			get { return(this.fonts[1]); }
+			get { return(this.fonts[(int)State.Hover]); }
 			set {
-				this.fonts[1]=value;
+				this.fonts[(int)State.Hover]=value;
 				this.Invalidate();
 			}
 		}
 
 		[ Category("Appearance") , Description("アクティブ時に表示されるフォントです。") , DefaultValue(null) ]
 		public Font ActiveFont {
-			get { return(this.fonts[2]); }
+			get { return(this.fonts[(int)State.Active]); }
 			set {
-				this.fonts[2]=value;
+				this.fonts[(int)State.Active]=value;
 				this.Invalidate();
 			}
 		}
 
 		[ Category("Appearance") , Description("無効時に表示されるフォントです。") , DefaultValue(null) ]
 		public Font DisabledFont {
-			get { return(this.fonts[3]); }
+			get { return(this.fonts[(int)State.Disabled]); }
 			set {
-				this.fonts[3]=value;
+				this.fonts[(int)State.Disabled]=value;
 				this.Invalidate();
 			}
 		}
@@ -255,9 +255,9 @@ namespace Dalvafen.FreeShapeButton {
 
 		[ Category("Appearance") , Description("マウス通過時に表示される前景色です。") ]
 		public Color HoverForeColor {
-			get { return(this.foreColors[1]); }
+			get { return(this.foreColors[(int)State.Hover]); }
 			set {
-				this.foreColors[1]=value;
+				this.foreColors[(int)State.Hover]=value;
 				this.Invalidate();
 			}
 		}
@@ -266,25 +266,25 @@ namespace Dalvafen.FreeShapeButton {
 		/// written by the designer.
 		/// </summary>
 		public bool ShouldSerializeHoverForeColor() {
-			return(this.foreColors[1]!=Color.Empty);
+			return(this.foreColors[(int)State.Hover]!=Color.Empty);
 		}
 		public void ResetHoverForeColor() {
-			this.foreColors[1]=Color.Empty;
+			this.foreColors[(int)State.Hover]=Color.Empty;
 		}
 
 		[ Category("Appearance") , Description("アクティブ時に表示される前景色です。") ]
 		public Color ActiveForeColor {
-			get { return(this.foreColors[2]); }
+			get { return(this.foreColors[(int)State.Active]); }
 			set {
-				this.foreColors[2]=value;
+				this.foreColors[(int)State.Active]=value;
 				this.Invalidate();
 			}
 		}
 		public bool ShouldSerializeActiveForeColor() {
-			return(this.foreColors[2]!=Color.Empty);
+			return(this.foreColors[(int)State.Active]!=Color.Empty);
 		}
 		public void ResetActiveForeColor() {
-			this.foreColors[2]=Color.Empty;
+			this.foreColors[(int)State.Active]=Color.Empty;
 		}
 
 		public override Color BackColor {
@@ -302,32 +302,32 @@ namespace Dalvafen.FreeShapeButton {
 
 		[ Category("Appearance") , Description("マウス通過時に表示される背景色です。") ]
 		public Color HoverBackColor {
-			get { return(this.backColors[1]); }
+			get { return(this.backColors[(int)State.Hover]); }
 			set {
-				this.backColors[1]=value;
+				this.backColors[(int)State.Hover]=value;
 				this.Invalidate();
 			}
 		}
 		public bool ShouldSerializeHoverBackColor() {
-			return(this.backColors[1]!=Color.Empty);
+			return(this.backColors[(int)State.Hover]!=Color.Empty);
 		}
 		public void ResetHoverBackColor() {
-			this.backColors[1]=Color.Empty;
+			this.backColors[(int)State.Hover]=Color.Empty;
 		}
 
 		[ Category("Appearance") , Description("アクティブ時に表示される背景色です。") ]
 		public Color ActiveBackColor {
-			get { return(this.backColors[2]); }
+			get { return(this.backColors[(int)State.Active]); }
 			set {
-				this.backColors[2]=value;
+				this.backColors[(int)State.Active]=value;
 				this.Invalidate();
 			}
 		}
 		public bool ShouldSerializeActiveBackColor() {
-			return(this.backColors[2]!=Color.Empty);
+			return(this.backColors[(int)State.Active]!=Color.Empty);
 		}
 		public void ResetActiveBackColor() {
-			this.backColors[2]=Color.Empty;
+			this.backColors[(int)State.Active]=Color.Empty;
 		}
 
 //--
@@ -491,10 +491,10 @@ namespace Dalvafen.FreeShapeButton {
 			if(((int)this.DrawStateImage>>(int)this.State & 0x01)!=0) {
 				// When disabled with no DisabledImage, the normal image is drawn greyed instead of
 				// using currentBmp.
-				if(this.Enabled || this.bmps[3]!=null) {
+				if(this.Enabled || this.bmps[(int)State.Disabled]!=null) {
 					pe.Graphics.DrawImage(this.currentBmp,0,0,this.currentBmp.Width,this.currentBmp.Height);
 				} else {
-					ControlPaint.DrawImageDisabled(pe.Graphics,this.bmps[0],0,0,this.BackColor);
+					ControlPaint.DrawImageDisabled(pe.Graphics,this.bmps[(int)State.Normal],0,0,this.BackColor);
 				}
 			}
 			if(this.Image!=null) {

@@ -15,15 +15,15 @@ namespace Dalvafen.FreeShapeButton
 
 		private Container components = null;
 		private Point mousePoint = new Point(0, 0);	
-		private Bitmap[] bmps = new Bitmap[6];
+		private Bitmap[] bmps = new Bitmap[(int)State.Count];
 		private Bitmap currentBmp = null;
-		private Region[] rgns = new Region[6];
-		private Font[] fonts = new Font[6];
+		private Region[] rgns = new Region[(int)State.Count];
+		private Font[] fonts = new Font[(int)State.Count];
 		private Font normalFont = null;
 		private bool fontSetByMyself = false;
 		private Color hoverLinkColor = Color.Empty;
 		private Color focusedLinkColor = Color.Empty;
-		private Color[] backColors = new Color[6];
+		private Color[] backColors = new Color[(int)State.Count];
 		private Color normalBackColor = Color.Empty;
 		private bool backColorSetByMyself = false;
 		private bool spacePressed = false;

@@ -11,14 +11,13 @@ namespace Dalvafen.FreeShapeButton {
     private long zyxData = 0;
     private Point mousePoint = new Point(0, 0);
     /// <summary>
-    /// Per-state arrays sized 6 and indexed by (int)State; only Normal through DefaultButton fit,
-    /// so State.Count must stay at 6 or these sizes must change with it.
+    /// Per-state arrays sized by State.Count and indexed by (int)State.
     /// </summary>
-    private Bitmap[] bmps = new Bitmap[6];
-    private Region[] rgns = new Region[6];
-    private Font[] fonts = new Font[6];
-    private Color[] foreColors = new Color[6];
-    private Color[] backColors = new Color[6];
+    private Bitmap[] bmps = new Bitmap[(int)State.Count];
+    private Region[] rgns = new Region[(int)State.Count];
+    private Font[] fonts = new Font[(int)State.Count];
+    private Color[] foreColors = new Color[(int)State.Count];
+    private Color[] backColors = new Color[(int)State.Count];
     private bool mouseDown = false;
     private bool mouseHover = false;
     private Bitmap currentBmp = null;

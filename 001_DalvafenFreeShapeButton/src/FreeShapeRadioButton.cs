@@ -20,13 +20,13 @@ public class FreeShapeRadioButton : RadioButton
     /// stays unused, because Normal takes its value from the base property. A null or Color.Empty
     /// entry means "not set" and falls back to the normal value.
     /// </summary>
-    readonly Bitmap[] bmpsUnchecked = new Bitmap[6];
-    readonly Bitmap[] bmpsChecked = new Bitmap[6];
-    readonly Region[] rgnsUnchecked = new Region[6];
-    readonly Region[] rgnsChecked = new Region[6];
-    readonly Font[] fonts = new Font[6];
-    readonly Color[] foreColors = new Color[6];
-    readonly Color[] backColors = new Color[6];
+    readonly Bitmap[] bmpsUnchecked = new Bitmap[(int)State.Count];
+    readonly Bitmap[] bmpsChecked = new Bitmap[(int)State.Count];
+    readonly Region[] rgnsUnchecked = new Region[(int)State.Count];
+    readonly Region[] rgnsChecked = new Region[(int)State.Count];
+    readonly Font[] fonts = new Font[(int)State.Count];
+    readonly Color[] foreColors = new Color[(int)State.Count];
+    readonly Color[] backColors = new Color[(int)State.Count];
 
     Bitmap currentBmp = null;
     Font normalFont = null;
