@@ -19,7 +19,7 @@ namespace Project6
     /// Windows Forms requires a single-threaded apartment; Run returns when the form closes.
     /// </summary>
     [STAThread]
-    public static void Project6() => Application.Run((Form) new TWinForm1());
+    public static void Project6() => Application.Run(new TWinForm1());
     [STAThread] static void Main() => Project6();
   }
 }

@@ -31,7 +31,7 @@ namespace Sample6
 
     private void InitializeComponent()
     {
-      this.components = (IContainer) new System.ComponentModel.Container();
+      this.components = new System.ComponentModel.Container();
       ResourceManager resourceManager = new ResourceManager(typeof (TWinForm1));
       this.freeShapeButtonUp = new FreeShapeButton();
       this.freeShapeButtonLeft = new FreeShapeButton();
@@ -158,17 +158,17 @@ namespace Sample6
       this.freeShapeButtonStart.ZyxData = 632452275815156250L;
       this.AutoScaleBaseSize = new Size(5, 12);
       this.ClientSize = new Size(443, 196);
-      this.Controls.Add((System.Windows.Forms.Control) this.freeShapeButtonStart);
-      this.Controls.Add((System.Windows.Forms.Control) this.freeShapeButtonSelect);
-      this.Controls.Add((System.Windows.Forms.Control) this.freeShapeButtonCross);
-      this.Controls.Add((System.Windows.Forms.Control) this.FreeShapeButtonCircle);
-      this.Controls.Add((System.Windows.Forms.Control) this.freeShapeButtonSquare);
-      this.Controls.Add((System.Windows.Forms.Control) this.freeShapeButtonTriangle);
-      this.Controls.Add((System.Windows.Forms.Control) this.freeShapeButtonCenter);
-      this.Controls.Add((System.Windows.Forms.Control) this.freeShapeButtonDown);
-      this.Controls.Add((System.Windows.Forms.Control) this.freeShapeButtonRight);
-      this.Controls.Add((System.Windows.Forms.Control) this.freeShapeButtonLeft);
-      this.Controls.Add((System.Windows.Forms.Control) this.freeShapeButtonUp);
+      this.Controls.Add(this.freeShapeButtonStart);
+      this.Controls.Add(this.freeShapeButtonSelect);
+      this.Controls.Add(this.freeShapeButtonCross);
+      this.Controls.Add(this.FreeShapeButtonCircle);
+      this.Controls.Add(this.freeShapeButtonSquare);
+      this.Controls.Add(this.freeShapeButtonTriangle);
+      this.Controls.Add(this.freeShapeButtonCenter);
+      this.Controls.Add(this.freeShapeButtonDown);
+      this.Controls.Add(this.freeShapeButtonRight);
+      this.Controls.Add(this.freeShapeButtonLeft);
+      this.Controls.Add(this.freeShapeButtonUp);
       this.FitRegionToStateImage = true;
       this.FormBorderStyle = FormBorderStyle.FixedSingle;
       this.MaximizeBox = false;
@@ -176,7 +176,7 @@ namespace Sample6
       this.Name = nameof (TWinForm1);
       this.NormalImage = resourceManager.GetObject("$this.NormalImage") as Bitmap;
       this.Text = "FreeShapeButton Sample6";
-      this.ToolTip.SetToolTip((System.Windows.Forms.Control) this, "ダブルクリックで終了／右クリックでタイトル表示");
+      this.ToolTip.SetToolTip(this, "ダブルクリックで終了／右クリックでタイトル表示");
       this.ZyxCode = 187572663;
       this.ZyxData = 632452277935156250L;
       this.MouseDown += new MouseEventHandler(this.TWinForm1_MouseDown);
@@ -252,19 +252,19 @@ namespace Sample6
 
     [ComVisible(false)]
     [CLSCompliant(false)]
-    public class j : Borland.Delphi.System.a
+    public class MetaClass : Borland.Delphi.System.a
     {
-      public static TWinForm1.j r;
+      public static TWinForm1.MetaClass Instance;
 
-      public j() => this.FInstanceTypeHandle = typeof (TWinForm1).TypeHandle;
+      public MetaClass() => this.FInstanceTypeHandle = typeof (TWinForm1).TypeHandle;
 
-      static j()
+      static MetaClass()
       {
-        TWinForm1.j.r = new TWinForm1.j();
+        TWinForm1.MetaClass.Instance = new TWinForm1.MetaClass();
         RuntimeHelpers.RunClassConstructor(typeof (TWinForm1).TypeHandle);
       }
 
-      public virtual object __n44d8890f883820620ec58307() => (object) new TWinForm1();
+      public virtual object Create() => new TWinForm1();
     }
   }
 }
