@@ -302,12 +302,12 @@ namespace Sample1
 
             // Indices 0 to 4 are exactly the five entries filled on Load, so adding a control
             // means adding an array entry there and raising this bound too.
-            for (var i = 0; i <= 5 - 1;                i++)
+            for (var i = 0; i <= 5 - 1; i++)
             {
                 this.freeShapeCheckBoxArray[i].FitRegionToStateImage = value;
             }
 
-            for (var i = 0; i <= 5 - 1;                i++)
+            for (var i = 0; i <= 5 - 1; i++)
             {
                 this.freeShapeRadioButtonArray[i].FitRegionToStateImage = value;
             }
@@ -317,16 +317,16 @@ namespace Sample1
         {
             // The arrays are filled on Load, so the tick box handler depends on Load having run
             // first. The order Ko to Do matches TabIndex 0 to 4 and the left-to-right positions.
-            this.freeShapeCheckBoxArray[(0)] = this.freeShapeCheckBoxKo;
-            this.freeShapeCheckBoxArray[(1)] = this.freeShapeCheckBoxMu;
-            this.freeShapeCheckBoxArray[(2)] = this.freeShapeCheckBoxRa;
-            this.freeShapeCheckBoxArray[(3)] = this.freeShapeCheckBoxTsu;
-            this.freeShapeCheckBoxArray[(4)] = this.freeShapeCheckBoxDo;
-            this.freeShapeRadioButtonArray[(0)] = this.freeShapeRadioButtonKo;
-            this.freeShapeRadioButtonArray[(1)] = this.freeShapeRadioButtonMu;
-            this.freeShapeRadioButtonArray[(2)] = this.freeShapeRadioButtonRa;
-            this.freeShapeRadioButtonArray[(3)] = this.freeShapeRadioButtonTsu;
-            this.freeShapeRadioButtonArray[(4)] = this.freeShapeRadioButtonDo;
+            this.freeShapeCheckBoxArray[0] = this.freeShapeCheckBoxKo;
+            this.freeShapeCheckBoxArray[1] = this.freeShapeCheckBoxMu;
+            this.freeShapeCheckBoxArray[2] = this.freeShapeCheckBoxRa;
+            this.freeShapeCheckBoxArray[3] = this.freeShapeCheckBoxTsu;
+            this.freeShapeCheckBoxArray[4] = this.freeShapeCheckBoxDo;
+            this.freeShapeRadioButtonArray[0] = this.freeShapeRadioButtonKo;
+            this.freeShapeRadioButtonArray[1] = this.freeShapeRadioButtonMu;
+            this.freeShapeRadioButtonArray[2] = this.freeShapeRadioButtonRa;
+            this.freeShapeRadioButtonArray[3] = this.freeShapeRadioButtonTsu;
+            this.freeShapeRadioButtonArray[4] = this.freeShapeRadioButtonDo;
         }
 
         protected override void Dispose(bool Disposing)
