@@ -292,7 +292,7 @@ namespace sample5
 			{
 				// With the data set here, for N=4: i=2 gives 4·√7≈10.58, i=3 gives
 				// 4·35^(1/3)≈13.08, and i=4 gives 4·50^(1/4)≈10.64, so the radius is about 13.08.
-				x = N * System.Math.Pow(System.Math.Abs(A[i]), (double)(1.0/i));
+				x = N * System.Math.Pow(System.Math.Abs(A[i]), 1.0/i);
 				if (x > max)
 					max = x;
 			}
