@@ -1,9 +1,5 @@
-using System.Security.AccessControl;
-using System.Timers;
 using Dalvafen.FreeShapeButton;
 using System.Windows.Forms;
-using System.Configuration.Assemblies;
-using System.Security.Permissions;
 using System;
 using System.Runtime.CompilerServices;
 namespace Sample5
