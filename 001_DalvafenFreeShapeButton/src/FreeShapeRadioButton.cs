@@ -683,13 +683,13 @@ public class FreeShapeRadioButton : RadioButton
 
         //CurrentBmpを現在のBitmapとします。
         //必ずBmpが取れる前提です。
-        Bitmap currentBitmap = Common.GetBitmap(bmps, this.State, currentBmp);
+        Bitmap bmp = Common.GetBitmap(bmps, this.State, currentBmp);
 
         // Animation is registered only when the shown bitmap changes, so each image is handed to
         // ImageAnimator once per switch rather than once per paint.
-        if(currentBitmap != currentBmp){
+        if(bmp != currentBmp){
             ImageAnimator.StopAnimate(currentBmp, new EventHandler(OnFrameChanged));
-            currentBmp = currentBitmap;
+            currentBmp = bmp;
             //アニメーションイメージの場合
             if(ImageAnimator.CanAnimate(currentBmp)){
                 ImageAnimator.Animate(currentBmp, new EventHandler(OnFrameChanged));
